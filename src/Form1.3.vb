@@ -31,10 +31,10 @@ Partial Public Class Form1
 
             ' ####
             If Len(selItem) > 65 Then
-                ' Characters 65–79 of the returned line, trimmed, give the first coordinate. Val
+                ' Characters 58–73 of the returned line, trimmed, give the first coordinate. Val
                 ' stops at the first character that isn't part of a number and gives 0 for empty
                 ' text, so "46.993200" gives 46.9932.
-                rwyText = selItem.Substring(65, 15)
+                rwyText = selItem.Substring(58, 16)
                 rwyText = Trim(rwyText)
                 val1 = Val(rwyText)
             Else

@@ -44,10 +44,10 @@ Partial Public Class Form1
                 Exit Sub
             End If
 
-            ' Substring is 0-based: longitude comes from the 15 characters starting at index 65,
-            ' latitude from index 82 to the end of the row.
+            ' Substring is 0-based: latitude comes from the 16 characters starting at index 58,
+            ' longitude from index 82 to the end of the row.
             If Len(DepStr) > 65 Then
-                tData = DepStr.Substring(65, 15)
+                tData = DepStr.Substring(58, 16)
                 tData = Trim(tData)
                 ' Val reads the leading number and gives 0 when there is none, so unreadable text
                 ' yields 0 degrees rather than an error. Only a short row sets ErrSw.
@@ -64,7 +64,7 @@ Partial Public Class Form1
             End If
 
             If Len(ArrStr) > 65 Then
-                tData = ArrStr.Substring(65, 15)
+                tData = ArrStr.Substring(58, 16)
                 tData = Trim(tData)
                 LonArr = Val(tData)
             Else
