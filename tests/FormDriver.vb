@@ -9,6 +9,16 @@ Imports System.Reflection
 Public NotInheritable Class FormDriver
     Implements IDisposable
 
+    ''' <summary>An apts.txt of three airports, not in ICAO order, with their runway rows.</summary>
+    Public Const Apts As String =
+        """YSSY  Sydney Kingsford Smith                            21      -33.946111          151.177222""" & vbCrLf &
+        """      16R                 155          109.50                   -33.930578          151.168611""" & vbCrLf &
+        """EDDF  Frankfurt Main                                   364       50.033333            8.570556""" & vbCrLf &
+        """      07C                 069          111.15                                                 """ & vbCrLf &
+        """      25C                 249             ---                                                 """ & vbCrLf &
+        """LIRF  Roma Fiumicino                                    15       41.800278           12.238889""" & vbCrLf &
+        """      16L                 160          110.30                                                 """ & vbCrLf
+
     Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())

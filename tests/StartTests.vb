@@ -16,7 +16,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub WithoutSimulatorTheErrorIsShownAndTheEditorStillWorks()
-        Using d As New FormDriver(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "apts.txt")))
+        Using d As New FormDriver(FormDriver.Apts)
             Assert.Contains("fsuipc-sim.txt", Assert.Single(d.Messages))
             Assert.False(d.Timer1.Enabled)
             d.Click("btnGetApts")

@@ -1,0 +1,51 @@
+Public Class DistanceTests
+    <Fact>
+    Public Sub DistanceBetweenTwoAirportsReadsSouthernLatitudes()
+        Using d As New FormDriver(FormDriver.Apts)
+            d.Click("btnGetApts")
+            d.Type("txtDepIcao", "EDDF")
+            d.Type("txtArrIcao", "YSSY")
+            d.Click("btnCalcDistance")
+            Assert.Equal("8901", d.Text("txtDistance"))
+            Assert.Equal("16496", d.Text("txtDistanceKm"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DistanceToAnUnknownAirportIsRefused()
+        Using d As New FormDriver(FormDriver.Apts)
+            d.Click("btnGetApts")
+            d.Type("txtDepIcao", "EDDF")
+            d.Type("txtArrIcao", "KJFK")
+            d.Click("btnCalcDistance")
+            Assert.Equal({"Icao: KJFK not Found, could be removed."}, d.Messages)
+            Assert.Equal("", d.Text("txtDistance"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TestDistanceFromTheTypedAirportToTheDestination()
+        Using d As New FormDriver(FormDriver.Apts)
+            d.Click("btnGetApts")
+            d.Type("txtInputLatitude", "50.033333")
+            d.Type("txtInputLongitude", "8.570556")
+            d.Type("txtInputDeparture", "YSSY")
+            d.Click("btnTestDistance")
+            Assert.Equal("8901", d.Text("txtInputDistance"))
+            Assert.Equal("16496", d.Text("txtInputDistanceKm"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TestDistanceWithoutLatitudeGivesQuestionMarks()
+        Using d As New FormDriver(FormDriver.Apts)
+            d.Click("btnGetApts")
+            d.Type("txtInputLongitude", "8.570556")
+            d.Type("txtInputDeparture", "YSSY")
+            d.Click("btnTestDistance")
+            Assert.Equal("?", d.Text("txtInputDistance"))
+            Assert.Equal("?", d.Text("txtInputDistanceKm"))
+            Assert.StartsWith("Latitude / Longitude not correct.", Assert.Single(d.Messages))
+        End Using
+    End Sub
+End Class
