@@ -19,6 +19,12 @@ Public NotInheritable Class FormDriver
         """LIRF  Roma Fiumicino                                    15       41.800278           12.238889""" & vbCrLf &
         """      16L                 160          110.30                                                 """ & vbCrLf
 
+    ' Raw values: true heading 90 degrees, gyro drift 45, magnetic variation 11.25; 1000 m MSL;
+    ' ground 100 m; latitude 22.5; longitude -11.25; FSX.
+    Public Const Sim As String = "0580 1073741824" & vbLf & "0C3E 8192" & vbLf & "02A0 2048" & vbLf &
+        "0570 4294967296000" & vbLf & "0B4C 100" & vbLf & "0560 10739297288192000" & vbLf &
+        "0568 -576460752303423488" & vbLf & "3308 8" & vbLf
+
     Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
@@ -70,6 +76,12 @@ Public NotInheritable Class FormDriver
     ''' <summary>Clicks a control, answering the message boxes with the given answers in turn.</summary>
     Public Sub Click(ByVal name As String, ByVal ParamArray replies As DialogResult())
         Raise(name, "OnClick", EventArgs.Empty, replies)
+    End Sub
+
+    ''' <summary>Selects a row of a list box and clicks it.</summary>
+    Public Sub ClickRow(ByVal name As String, ByVal row As Integer, ByVal ParamArray replies As DialogResult())
+        Find(Of ListBox)(name).SelectedIndex = row
+        Click(name, replies)
     End Sub
 
     Public Sub Raise(ByVal name As String, ByVal handler As String, ByVal args As EventArgs, ByVal replies As DialogResult())
