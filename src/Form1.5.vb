@@ -98,10 +98,10 @@ Partial Public Class Form1
             ' m > 0 means no runway can be moved into row 0, which always holds the airport
             ' record.
             If m > 0 Then ' don't move it to #1
-                ' The copy is inserted first and the original removed after, so the list never
-                ' loses the record between the two steps.
+                ' The copy is inserted first and the original, now at j + 1, removed after, so the list
+                ' never loses the record between the two steps.
                 ListBox3.Items.Insert(m, ListBox3.SelectedItem)
-                ListBox3.Items.RemoveAt(ListBox3.SelectedIndex)
+                ListBox3.Items.RemoveAt(j + 1)
                 ListBox3.SelectedIndex = m
             End If
             ' Latitude, Longitude = fixed at #1
