@@ -84,6 +84,12 @@ Public NotInheritable Class FormDriver
         Click(name, replies)
     End Sub
 
+    ''' <summary>Releases a mouse button over a row of a list box.</summary>
+    Public Sub MouseUp(ByVal name As String, ByVal row As Integer, ByVal button As MouseButtons, ByVal ParamArray replies As DialogResult())
+        Dim r As Drawing.Rectangle = Find(Of ListBox)(name).GetItemRectangle(row)
+        Raise(name, "OnMouseUp", New MouseEventArgs(button, 1, r.X + 5, r.Y + r.Height \ 2, 0), replies)
+    End Sub
+
     Public Sub Raise(ByVal name As String, ByVal handler As String, ByVal args As EventArgs, ByVal replies As DialogResult())
         Messages.Clear()
         Array.ForEach(replies, AddressOf Answers.Enqueue)
