@@ -46,6 +46,8 @@ Public Class DistanceTests
             Assert.Equal("?", d.Text("txtInputDistance"))
             Assert.Equal("?", d.Text("txtInputDistanceKm"))
             Assert.StartsWith("Latitude / Longitude not correct.", Assert.Single(d.Messages))
+            d.Click("btnHelpTestDistance")
+            Assert.StartsWith("(1) For distance test the Airport data fields must be completed.", Assert.Single(d.Messages))
         End Using
     End Sub
 End Class

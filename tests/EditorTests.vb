@@ -168,6 +168,8 @@ Public Class EditorTests
             d.MouseUp("ListBox3", 1, MouseButtons.Left)
             Assert.StartsWith("Runway Data Fields not cleared!", Assert.Single(d.Messages))
             Assert.Equal(2, d.Items("ListBox3").Length)
+            d.Click("Button7")
+            Assert.StartsWith("Editor Click procedure.", Assert.Single(d.Messages))
         End Using
     End Sub
 
