@@ -17,9 +17,8 @@ Public Class AirportFileTests
 
     <Fact>
     Public Sub LoadFillsTheListsAndCountsTheAirports()
-        Using d As New FormDriver(FormDriver.Apts)
-            d.Click("btnGetApts")
-            Assert.Equal(FormDriver.Apts.Replace("""", "").Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries), d.Items("ListBox1"))
+        Using d As FormDriver = FormDriver.Loaded()
+            Assert.Equal(FormDriver.AptsRows, d.Items("ListBox1"))
             Assert.Equal("3", d.Text("txtList1Count"))
             Assert.Equal({"EDDF", "LIRF", "YSSY"}, d.Items("IcaoListBox"))
         End Using
@@ -36,8 +35,7 @@ Public Class AirportFileTests
 
     <Fact>
     Public Sub SecondLoadAsksAndNoKeepsTheLists()
-        Using d As New FormDriver(FormDriver.Apts)
-            d.Click("btnGetApts")
+        Using d As FormDriver = FormDriver.Loaded()
             d.ClickRow("ListBox1", 2, DialogResult.Yes)
             d.Click("btnGetApts", DialogResult.No)
             Assert.Contains("You overwrite any changed data!", Assert.Single(d.Messages))
@@ -49,8 +47,7 @@ Public Class AirportFileTests
 
     <Fact>
     Public Sub SearchSelectsTheAirportsRow()
-        Using d As New FormDriver(FormDriver.Apts)
-            d.Click("btnGetApts")
+        Using d As FormDriver = FormDriver.Loaded()
             d.Type("TextBox2", "EDDF")
             d.Click("Button8")
             Assert.Equal(2, d.Find(Of ListBox)("ListBox1").SelectedIndex)
@@ -62,8 +59,7 @@ Public Class AirportFileTests
 
     <Fact>
     Public Sub DeleteMarksTheRowAndReInsertRestoresIt()
-        Using d As New FormDriver(FormDriver.Apts)
-            d.Click("btnGetApts")
+        Using d As FormDriver = FormDriver.Loaded()
             Dim eddf As String = d.Items("ListBox1")(2)
             d.ClickRow("ListBox1", 2, DialogResult.Yes)
             Assert.Equal("EDDF  ????", d.Items("ListBox1")(2))
@@ -81,8 +77,7 @@ Public Class AirportFileTests
 
     <Fact>
     Public Sub NewAptsFileHoldsTheLiveAirportsInIcaoOrder()
-        Using d As New FormDriver(FormDriver.Apts)
-            d.Click("btnGetApts")
+        Using d As FormDriver = FormDriver.Loaded()
             d.ClickRow("ListBox1", 5, DialogResult.Yes)
             d.Click("Button2", DialogResult.Yes, DialogResult.Yes)
             Dim lines As String() = FormDriver.Apts.Split({vbCrLf}, StringSplitOptions.None)

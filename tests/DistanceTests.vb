@@ -1,8 +1,7 @@
 Public Class DistanceTests
     <Fact>
     Public Sub DistanceBetweenTwoAirportsReadsSouthernLatitudes()
-        Using d As New FormDriver(FormDriver.Apts)
-            d.Click("btnGetApts")
+        Using d As FormDriver = FormDriver.Loaded()
             d.Type("txtDepIcao", "EDDF")
             d.Type("txtArrIcao", "YSSY")
             d.Click("btnCalcDistance")
@@ -13,8 +12,7 @@ Public Class DistanceTests
 
     <Fact>
     Public Sub DistanceToAnUnknownAirportIsRefused()
-        Using d As New FormDriver(FormDriver.Apts)
-            d.Click("btnGetApts")
+        Using d As FormDriver = FormDriver.Loaded()
             d.Type("txtDepIcao", "EDDF")
             d.Type("txtArrIcao", "KJFK")
             d.Click("btnCalcDistance")
@@ -25,8 +23,7 @@ Public Class DistanceTests
 
     <Fact>
     Public Sub TestDistanceFromTheTypedAirportToTheDestination()
-        Using d As New FormDriver(FormDriver.Apts)
-            d.Click("btnGetApts")
+        Using d As FormDriver = FormDriver.Loaded()
             d.Type("txtInputLatitude", "50.033333")
             d.Type("txtInputLongitude", "8.570556")
             d.Type("txtInputDeparture", "YSSY")
@@ -38,8 +35,7 @@ Public Class DistanceTests
 
     <Fact>
     Public Sub TestDistanceWithoutLatitudeGivesQuestionMarks()
-        Using d As New FormDriver(FormDriver.Apts)
-            d.Click("btnGetApts")
+        Using d As FormDriver = FormDriver.Loaded()
             d.Type("txtInputLongitude", "8.570556")
             d.Type("txtInputDeparture", "YSSY")
             d.Click("btnTestDistance")

@@ -3,12 +3,6 @@ Public Class EditorTests
     Private Const Rwy04L As String = "      04L                 044          110.90                    40.625000          -73.770000"
     Private Const Rwy22R As String = "      22R                 224             ---                                                 "
 
-    Private Shared Function Loaded() As FormDriver
-        Dim d As New FormDriver(FormDriver.Apts)
-        d.Click("btnGetApts")
-        Return d
-    End Function
-
     Private Shared Sub TypeKjfk(ByVal d As FormDriver)
         d.Type("txtInputIcao", "KJFK")
         d.Type("txtInputAptName", "JOHN F KENNEDY")
@@ -28,7 +22,7 @@ Public Class EditorTests
 
     ''' <summary>Loads the airports, enters edit mode and picks EDDF, as a user would.</summary>
     Private Shared Function EditingEddf() As FormDriver
-        Dim d As FormDriver = Loaded()
+        Dim d As FormDriver = FormDriver.Loaded()
         d.Click("Button1", DialogResult.Yes)
         Assert.Equal({"Open Edit Airport procedure ? ", "Select 1 Airport / Icao."}, d.Messages)
         d.ClickRow("ListBox1", 2, DialogResult.Yes)
@@ -37,7 +31,7 @@ Public Class EditorTests
 
     <Fact>
     Public Sub CopyToEditorBuildsTheAirportAndRunwayLines()
-        Using d As FormDriver = Loaded()
+        Using d As FormDriver = FormDriver.Loaded()
             TypeKjfk(d)
             d.Click("btnCopyInputIntoList")
             Assert.Empty(d.Messages)
@@ -51,7 +45,7 @@ Public Class EditorTests
 
     <Fact>
     Public Sub CopyToEditorRefusesBadInput()
-        Using d As FormDriver = Loaded()
+        Using d As FormDriver = FormDriver.Loaded()
             TypeKjfk(d)
             d.Type("txtInputLatitude", "40.6397")
             d.Click("btnCopyInputIntoList")
@@ -82,7 +76,7 @@ Public Class EditorTests
 
     <Fact>
     Public Sub AddSaveAppendsTheEditorLines()
-        Using d As FormDriver = Loaded()
+        Using d As FormDriver = FormDriver.Loaded()
             TypeKjfk(d)
             d.Click("btnCopyInputIntoList")
             d.Click("btnAddInputToAirportFile", DialogResult.Yes)
@@ -96,7 +90,7 @@ Public Class EditorTests
 
     <Fact>
     Public Sub AddSaveRefusals()
-        Using d As FormDriver = Loaded()
+        Using d As FormDriver = FormDriver.Loaded()
             d.Click("btnAddInputToAirportFile")
             Assert.Equal({"No Airport Data found in ListBox."}, d.Messages)
 
@@ -117,7 +111,7 @@ Public Class EditorTests
 
     <Fact>
     Public Sub ClearButtonsEmptyAfterYesOnly()
-        Using d As FormDriver = Loaded()
+        Using d As FormDriver = FormDriver.Loaded()
             TypeKjfk(d)
             d.Click("btnCopyInputIntoList")
             TypeRunway(d, "22R", "224", "")
@@ -139,11 +133,10 @@ Public Class EditorTests
 
     <Fact>
     Public Sub EditAirportTakesItIntoTheEditorAndExitClears()
-        Dim lines As String() = FormDriver.Apts.Replace("""", "").Split({vbCrLf}, StringSplitOptions.None)
         Using d As FormDriver = EditingEddf()
-            Assert.Equal({lines(2), lines(3), lines(4)}, d.Items("ListBox3"))
+            Assert.Equal(FormDriver.AptsRows.Skip(2).Take(3), d.Items("ListBox3"))
             Assert.Equal("EDDF  ????", d.Items("ListBox1")(2))
-            Assert.Equal({lines(2)}, d.Items("ListBox2"))
+            Assert.Equal({FormDriver.AptsRows(2)}, d.Items("ListBox2"))
             Assert.Equal("2", d.Text("txtList1Count"))
 
             d.MouseUp("ListBox3", 0, MouseButtons.Left)

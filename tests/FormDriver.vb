@@ -19,6 +19,9 @@ Public NotInheritable Class FormDriver
         """LIRF  Roma Fiumicino                                    15       41.800278           12.238889""" & vbCrLf &
         """      16L                 160          110.30                                                 """ & vbCrLf
 
+    ''' <summary>The rows of Apts as the Airport List shows them, without their quotes.</summary>
+    Public Shared ReadOnly AptsRows As String() = Apts.Replace("""", "").Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+
     ' Raw values: true heading 90 degrees, gyro drift 45, magnetic variation 11.25; 1000 m MSL;
     ' ground 100 m; latitude 22.5; longitude -11.25; FSX.
     Public Const Sim As String = "0580 1073741824" & vbLf & "0C3E 8192" & vbLf & "02A0 2048" & vbLf &
@@ -46,6 +49,13 @@ Public NotInheritable Class FormDriver
         Form.Show()
         Pump(100)
     End Sub
+
+    ''' <summary>Starts the program on Apts and loads it, as a user would.</summary>
+    Public Shared Function Loaded() As FormDriver
+        Dim d As New FormDriver(Apts)
+        d.Click("btnGetApts")
+        Return d
+    End Function
 
     Public Function FilePath(ByVal name As String) As String
         Return Path.Combine(Folder, name)
