@@ -30,7 +30,7 @@ Partial Public Class Form1
             selItem = getAirportStr(ZeilenInhalt, "D")
 
             ' ####
-            If Len(selItem) > 65 Then
+            If Len(selItem) > 73 Then
                 ' Characters 58–73 of the returned line, trimmed, give the first coordinate. Val
                 ' stops at the first character that isn't part of a number and gives 0 for empty
                 ' text, so "46.993200" gives 46.9932.
@@ -40,7 +40,7 @@ Partial Public Class Form1
             Else
                 ns1 = 1
             End If
-            If Len(selItem) > 65 Then
+            If Len(selItem) > 82 Then
                 rwyText = selItem.Substring(82, Len(selItem) - 82) ' Longitude_1
                 rwyText = Trim(rwyText)
                 val2 = Val(rwyText)

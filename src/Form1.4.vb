@@ -46,7 +46,7 @@ Partial Public Class Form1
 
             ' Substring is 0-based: latitude comes from the 16 characters starting at index 58,
             ' longitude from index 82 to the end of the row.
-            If Len(DepStr) > 65 Then
+            If Len(DepStr) > 73 Then
                 tData = DepStr.Substring(58, 16)
                 tData = Trim(tData)
                 ' Val reads the leading number and gives 0 when there is none, so unreadable text
@@ -55,7 +55,7 @@ Partial Public Class Form1
             Else
                 ErrSw = 1
             End If
-            If Len(DepStr) > 65 Then
+            If Len(DepStr) > 82 Then
                 tData = DepStr.Substring(82, Len(DepStr) - 82)
                 tData = Trim(tData)
                 LatDep = Val(tData)
@@ -63,14 +63,14 @@ Partial Public Class Form1
                 ErrSw = 1
             End If
 
-            If Len(ArrStr) > 65 Then
+            If Len(ArrStr) > 73 Then
                 tData = ArrStr.Substring(58, 16)
                 tData = Trim(tData)
                 LonArr = Val(tData)
             Else
                 ErrSw = 1
             End If
-            If Len(ArrStr) > 65 Then
+            If Len(ArrStr) > 82 Then
                 tData = ArrStr.Substring(82, Len(ArrStr) - 82)
                 tData = Trim(tData)
                 LatArr = Val(tData)

@@ -46,4 +46,22 @@ Public Class DistanceTests
             Assert.StartsWith("(1) For distance test the Airport data fields must be completed.", Assert.Single(d.Messages))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub DistancesToAnAirportLineWithoutLongitudeGiveQuestionMarks()
+        Using d As New FormDriver(FormDriver.Apts & """KSHT  Short Line Field                                    10       40.000000""")
+            d.Click("btnGetApts")
+            d.Type("txtDepIcao", "EDDF")
+            d.Type("txtArrIcao", "KSHT")
+            d.Click("btnCalcDistance")
+            Assert.Equal("?", d.Text("txtDistance"))
+            Assert.Equal({"Latitude / Longitude not correct. Check Airport-Data. Could be removed."}, d.Messages)
+            d.Type("txtInputLatitude", "50.033333")
+            d.Type("txtInputLongitude", "8.570556")
+            d.Type("txtInputDeparture", "KSHT")
+            d.Click("btnTestDistance")
+            Assert.Equal("?", d.Text("txtInputDistance"))
+            Assert.StartsWith("Latitude / Longitude not correct.", Assert.Single(d.Messages))
+        End Using
+    End Sub
 End Class
