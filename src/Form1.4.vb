@@ -230,11 +230,11 @@ Partial Public Class Form1
 
         Title = "Create New_apts File (Orignal 'apts.txt' File is not changing!)" ' Define title. 
         Response = MsgBox(Mess, Style, Title)
-        If delListBoxIcaocount > 0 Then
+        If delListBoxIcaocount > 0 And Response = vbYes Then
             Mess = "There are: " & delListBoxIcaocount.ToString & " Apt's marked as Deleted!" & vbCrLf & vbCrLf & " NO = Exit [STOP proceeding]" & vbCrLf & vbCrLf & "Yes = Proceed (Deleted Apt's will not be saved)"
             Style = vbYesNo + vbCritical + vbDefaultButton2 ' Define buttons.
             Title = "Check Deleted Apt's before proceeding!" ' Define title.
-            ' When deleted airports exist, this second answer replaces the first one, so it alone
+            ' When deleted airports exist, a first Yes is asked again, and this second answer then
             ' decides whether the file is written.
             Response = MsgBox(Mess, Style, Title)
         End If
@@ -244,7 +244,8 @@ Partial Public Class Form1
             ' Type 1 removes duplicate codes from IcaoListBox, so each airport below is looked up
             ' and written once.
             SortIcaoList(1)
-            If My.Computer.FileSystem.DirectoryExists(curPath) Then
+            ' An empty ICAO list, which SortIcaoList has reported, writes nothing.
+            If My.Computer.FileSystem.DirectoryExists(curPath) And IcaoListBox.Items.Count > 0 Then
                 curListBoxIcaocount = IcaoListBox.Items.Count
                 ProgressBar7.Maximum = curListBoxIcaocount
                 ProgressBar7.Visible = True

@@ -83,6 +83,14 @@ Public Class AirportFileTests
             Dim lines As String() = FormDriver.Apts.Split({vbCrLf}, StringSplitOptions.None)
             Assert.Equal({lines(2), lines(3), lines(4), lines(0), lines(1)}, File.ReadAllLines(d.FilePath("New_apts.txt")))
             Assert.True(d.Find(Of Button)("Button9").Visible)
+
+            ' With every airport deleted the ICAO list is empty: nothing is written and no swap offered.
+            d.ClickRow("ListBox1", 2, DialogResult.Yes)
+            d.ClickRow("ListBox1", 0, DialogResult.Yes)
+            d.Click("Button2", DialogResult.Yes, DialogResult.Yes)
+            Assert.Equal({"First Load Airports - click on [Load Apt's]"}, d.Messages.Skip(2))
+            Assert.Equal(5, File.ReadAllLines(d.FilePath("New_apts.txt")).Length)
+            Assert.False(d.Find(Of Button)("Button9").Visible)
         End Using
     End Sub
 
