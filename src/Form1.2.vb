@@ -181,8 +181,7 @@ Partial Public Class Form1
                 MessageBox.Show("The connection to Flight Sim has been lost.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
             Else
-                ' Some other error. Throw it to the outer handler
-                Throw ex
+                ' Some other error: like any other below, it shows no message and polling goes on.
 
             End If
 
@@ -496,10 +495,10 @@ Partial Public Class Form1
                     ProgressBar7.Value = AptCount
                 End If
 
-                If bFromDiskStd > "" Then 'Verify if line input has a value...
+                If Len(bFromDiskStd) > 1 Then 'Verify if line input has a value...
 
                     ' Only lines whose leading code has more than two characters are counted, but
-                    ' every non-blank line is still added.
+                    ' every line of more than one character is still added.
                     If Len(workString) > 2 Then
 
                         AptLine = AptLine + 1

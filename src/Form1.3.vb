@@ -267,7 +267,7 @@ Partial Public Class Form1
             End If
         End If
 
-        If err = 1 And Trim(txtInputFrequency.Text) = "---" Then
+        If err <> 0 And Trim(txtInputFrequency.Text) = "---" Then
             txtInputFrequency.Text = ""
         End If
 

@@ -461,11 +461,11 @@ Partial Public Class Form1
             For ListLoop = 0 To curListBoxcount - 1
                 newString = ListBox1.Items(ListLoop)
                 tmpString = Trim(Mid(newString, 1, 4))
-                If Len(tmpString) > 2 And tmpIcao = tmpString Then
+                If Len(tmpString) > 2 And tmpIcao = tmpString And Trim(Mid(newString, 7, 4)) = "????" Then
                     Found = True
-                    ' The first ListBox1 row with this ICAO is overwritten with the saved row. A
-                    ' deleted row keeps its ICAO in columns 1-4, so its placeholder can match
-                    ' here.
+                    ' The first placeholder with this ICAO is overwritten with the saved row. A
+                    ' deleted row keeps its ICAO in columns 1-4 and "????" in columns 7-10; a live
+                    ' row with the same ICAO is left as it is.
                     ListBox1.Items(ListLoop) = delString
                     Exit For
                 End If
