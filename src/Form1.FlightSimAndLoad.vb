@@ -27,15 +27,10 @@ Partial Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim s As String = ""
-
-        s = CurDir()
-
         OpenFSUIPC()
 
-        ' -1 makes the window topmost; flags 1 and 2 keep its current size and position, so the
-        ' zeros are ignored.
-        SetWindowPos(Me.Handle, -1, 0, 0, 0, 0, &H1 Or &H2)
+        ' The flags keep the window's current size and position, so the zeros are ignored.
+        SetWindowPos(Me.Handle, HWND_TOPMOST, 0, 0, 0, 0, SWP_NOSIZE Or SWP_NOMOVE)
 
     End Sub
 
@@ -78,10 +73,7 @@ Partial Public Class Form1
             ' A version error is reported but does not stop the position readings that follow.
             Try
 
-                DummyShort = FsVersion.Value
-
-
-                Select Case DummyShort
+                Select Case FsVersion.Value
 
 
                     Case 1
@@ -129,10 +121,8 @@ Partial Public Class Form1
 
             End Try
 
-            Dim testDouble As Double = getCompass()
-
             ' The "0" format rounds, so 359.6 shows as 360.
-            txtCompass.Text = testDouble.ToString("0")
+            txtCompass.Text = getCompass().ToString("0")
 
             ' Altitude arrives in metres with a 32-bit fraction, so dividing by 2^32 gives metres;
             ' 1000 m (raw 1000 × 2^32) shows as 3281 ft.
@@ -235,11 +225,9 @@ Partial Public Class Form1
         compass = Norm360(compass)
 
 
-        getCompass = compass
-
         CompassDec = compass
 
-        Return getCompass
+        Return compass
 
     End Function
 
@@ -285,9 +273,9 @@ Partial Public Class Form1
 
         ' Exactly 1 or -1 is handled apart to avoid dividing by zero; 1 yields 0.
         If Abs(rad) <> 1 Then
-            result = pi / 2 - Atan(rad / Sqrt(1 - rad * rad))
+            result = PI / 2 - Atan(rad / Sqrt(1 - rad * rad))
         ElseIf rad = -1 Then
-            result = pi
+            result = PI
         End If
 
         acos = result
@@ -296,14 +284,14 @@ Partial Public Class Form1
 
     Function deg2rad(ByVal Deg)
 
-        deg2rad = CDbl((Deg * pi) / 180)
+        deg2rad = (Deg * PI) / 180
 
 
     End Function
 
     Function rad2deg(ByVal Rad)
 
-        rad2deg = CDbl((Rad * 180) / pi)
+        rad2deg = (Rad * 180) / PI
 
     End Function
 

@@ -13,7 +13,6 @@ Partial Public Class Form1
     Friend WithEvents ListBox4 As System.Windows.Forms.ListBox
 
     Private Const AppTitle As String = "Add Airports to CockpitStatus Programs"
-    Private Const pi As Double = 3.141592653589793
 
     ''' <summary>
     ''' Combining SWP_NOSIZE Or SWP_NOMOVE lets SetWindowPos change only the Z-order, keeping the
@@ -54,14 +53,8 @@ Partial Public Class Form1
     ''' </summary>
     Private lat1 As Double = 0.0 'Aircraft Latitude
     Private lon1 As Double = 0.0 'Aircraft Longitude
-    Private RwyAlt As Long = 0
-    Private DummyShort As Short = 0
 
-    Private JumpOverListBoxChanged As Boolean = False
-    Private JumpOverListBoxChanged2 As Boolean = False
     Private EditAirport As Boolean = False
-    Private EditStartIdx As Integer = 0
-    Private EditEndIdx As Integer = 0
 
     Public CompassDec As Double = 0.0
     Public MagVariation As Double = 0.0
