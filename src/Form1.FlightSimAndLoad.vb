@@ -326,24 +326,22 @@ Partial Public Class Form1
 
     Private Sub btnGetApts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetApts.Click
 
-        Dim acount As Integer = 0
+        Dim askToOverwrite As Boolean = False
+        Dim loadFile As Boolean = True
 
-        Dim ICAOFlightPlan As Boolean = False
-        Dim IcaoClean As Boolean = True
-
-        Dim bFromDisk As String = ""
-        Dim bFromDiskStd As String = ""
+        Dim aptsFile As String = ""
+        Dim aptsLine As String = ""
         Dim msglist As String = ""
 
-        Dim AptCount As Integer = 0
+        Dim LineCount As Integer = 0
 
         Dim workString As String = ""
 
         Dim AptLine As Integer = 0
 
 
-        bFromDisk = CurDir()
-        bFromDisk = bFromDisk + "\apts.txt"
+        aptsFile = CurDir()
+        aptsFile = aptsFile + "\apts.txt"
 
         Dim ctx1 As Integer = ListBox1.Items.Count
 
@@ -353,9 +351,9 @@ Partial Public Class Form1
 
         Dim ctx3 As Integer = ListBox3.Items.Count
 
-        ICAOFlightPlan = False
+        askToOverwrite = False
 
-        IcaoClean = True
+        loadFile = True
 
         My.Computer.Audio.Play("switch_small.wav", AudioPlayMode.Background)
 
@@ -364,14 +362,14 @@ Partial Public Class Form1
         ' If ListBox1 has items
         If ctx1 > 0 Then
 
-            ICAOFlightPlan = True
+            askToOverwrite = True
 
         End If
 
         ' If ListBox2 has items
         If ctx2 > 0 Then
 
-            ICAOFlightPlan = True
+            askToOverwrite = True
 
             ' These run before the user answers, so they stay changed even if the reload is
             ' declined.
@@ -384,14 +382,14 @@ Partial Public Class Form1
         ' If ListBox3 has items
         If ctx3 > 0 Then
 
-            ICAOFlightPlan = True
+            askToOverwrite = True
 
         End If
 
         ' The confirmation is asked only when ListBox1 already holds airports, whatever the other
         ' lists contain.
         If ctx1 = 0 Then
-            ICAOFlightPlan = False
+            askToOverwrite = False
         End If
 
 
@@ -404,13 +402,13 @@ Partial Public Class Form1
 
         Dim Ret As MsgBoxResult
 
-        If ICAOFlightPlan Then
+        If askToOverwrite Then
 
             Ret = MsgBox(msglist, Msgvar, title)
 
             If Ret = MsgBoxResult.Yes Then
 
-                IcaoClean = True
+                loadFile = True
 
                 ListBox1.Items.Clear()
                 ListBox2.Items.Clear()
@@ -424,7 +422,7 @@ Partial Public Class Form1
 
             Else
 
-                IcaoClean = False
+                loadFile = False
 
             End If
 
@@ -433,23 +431,23 @@ Partial Public Class Form1
 
         ' A declined confirmation loads nothing; the file is read from the current directory, not
         ' the program folder.
-        If My.Computer.FileSystem.FileExists(bFromDisk) And IcaoClean Then
+        If My.Computer.FileSystem.FileExists(aptsFile) And loadFile Then
 
             ProgressBar7.Visible = True
             ProgressBar7.Value = 0
 
 
             'Open the file in Sequential Input mode.
-            FileOpen(1, bFromDisk, OpenMode.Input)
+            FileOpen(1, aptsFile, OpenMode.Input)
 
             ' First pass only counts non-blank lines to size the progress bar.
             Do Until EOF(1)
 
-                bFromDiskStd = Trim(LineInput(1)) 'VB legge l'intera riga
+                aptsLine = Trim(LineInput(1)) 'VB legge l'intera riga
 
-                If bFromDiskStd > "" Then 'Verify if line input has a value...
+                If aptsLine > "" Then 'Verify if line input has a value...
 
-                    AptCount = AptCount + 1 'count valid airports
+                    LineCount = LineCount + 1 'count non-blank lines
 
                 End If
 
@@ -459,31 +457,31 @@ Partial Public Class Form1
             'Close file #1.
             FileClose(1)
 
-            ProgressBar7.Maximum = AptCount
+            ProgressBar7.Maximum = LineCount
 
-            AptCount = 0
+            LineCount = 0
             'Open the file in Sequential Input mode.
-            FileOpen(1, bFromDisk, OpenMode.Input)
+            FileOpen(1, aptsFile, OpenMode.Input)
 
             Do Until EOF(1)
 
-                bFromDiskStd = LineInput(1) 'VB legge l'intera riga
+                aptsLine = LineInput(1) 'VB legge l'intera riga
 
-                bFromDiskStd = Trim(bFromDiskStd)
+                aptsLine = Trim(aptsLine)
 
                 ' The code is taken before the first character is stripped below, so it includes
                 ' that character.
-                workString = Trim$(Mid(bFromDiskStd, 1, 4))
+                workString = Trim$(Mid(aptsLine, 1, 4))
 
 
-                AptCount = AptCount + 1
+                LineCount = LineCount + 1
 
                 ' The second pass counts blank lines too, so the value is capped at the maximum.
-                If AptCount <= ProgressBar7.Maximum Then
-                    ProgressBar7.Value = AptCount
+                If LineCount <= ProgressBar7.Maximum Then
+                    ProgressBar7.Value = LineCount
                 End If
 
-                If Len(bFromDiskStd) > 1 Then 'Verify if line input has a value...
+                If Len(aptsLine) > 1 Then 'Verify if line input has a value...
 
                     ' Only lines whose leading code has more than two characters are counted, but
                     ' every line of more than one character is still added.
@@ -494,9 +492,9 @@ Partial Public Class Form1
                     End If
 
                     ' Drops the first and last character: "xABCDy" becomes "ABCD".
-                    bFromDiskStd = bFromDiskStd.Substring(1, Len(bFromDiskStd) - 2)
+                    aptsLine = aptsLine.Substring(1, Len(aptsLine) - 2)
 
-                    ListBox1.Items.Add(bFromDiskStd)
+                    ListBox1.Items.Add(aptsLine)
 
                 End If
 
@@ -536,9 +534,9 @@ Partial Public Class Form1
 
             SortIcaoList(0)
 
-        ElseIf My.Computer.FileSystem.FileExists(bFromDisk) = False Then
+        ElseIf My.Computer.FileSystem.FileExists(aptsFile) = False Then
 
-            MsgBox("File: " + bFromDisk + " not found!")
+            MsgBox("File: " + aptsFile + " not found!")
 
         End If
 
@@ -550,7 +548,7 @@ Partial Public Class Form1
         Dim ctxt As Integer = ListBox1.Items.Count
 
         Dim AirStr As String = ""
-        Dim foundDeparr As Boolean = True
+        Dim deparrNotFound As Boolean = True
         Dim apt_dep_str As String = ""
         Dim IcaoStr As String = ""
 
@@ -562,7 +560,7 @@ Partial Public Class Form1
 
         Dim ICAO As String = ""
 
-        foundDeparr = True
+        deparrNotFound = True
 
         getAirportStr = ""
 
@@ -610,7 +608,7 @@ Partial Public Class Form1
 
                         getAirportStr = AirStr
 
-                        foundDeparr = False
+                        deparrNotFound = False
 
                         Exit For
 
@@ -627,7 +625,7 @@ Partial Public Class Form1
         End If
 
         ' "error" is returned for no match, an empty list or an empty code.
-        If foundDeparr = True Then
+        If deparrNotFound = True Then
 
             getAirportStr = "error"
 
