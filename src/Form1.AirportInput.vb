@@ -6,21 +6,21 @@ Partial Public Class Form1
         Dim selItem As String
         Dim ZeilenInhalt As String = ""
         Dim rwyText As String = ""
-        Dim distinM As Integer = 0
+        Dim distinNm As Integer = 0
         Dim distinKM As Integer = 0
         Dim cNow As String = ""
 
-        Dim val1, lat1, lon1 As Object
-        Dim val2 As Object
+        Dim aptLat, inputLat, inputLon As Object
+        Dim aptLon As Object
 
-        Dim ns1 As Integer = 0
+        Dim missing As Integer = 0
 
         selItem = ""
 
         My.Computer.Audio.Play("switch_small.wav", AudioPlayMode.Background)
         Button9.Visible = False
 
-        val1 = 0 : val2 = 0 : lat1 = 0 : lon1 = 0
+        aptLat = 0 : aptLon = 0 : inputLat = 0 : inputLon = 0
 
         cNow = txtInputDeparture.Text
         cNow = Trim(cNow)
@@ -36,41 +36,41 @@ Partial Public Class Form1
                 ' text, so "46.993200" gives 46.9932.
                 rwyText = selItem.Substring(58, 16)
                 rwyText = Trim(rwyText)
-                val1 = Val(rwyText)
+                aptLat = Val(rwyText)
             Else
-                ns1 = 1
+                missing = 1
             End If
             If Len(selItem) > 82 Then
                 rwyText = selItem.Substring(82, Len(selItem) - 82) ' Longitude_1
                 rwyText = Trim(rwyText)
-                val2 = Val(rwyText)
+                aptLon = Val(rwyText)
             Else
-                ns1 = 1
+                missing = 1
             End If
             '####
 
             rwyText = txtInputLatitude.Text
             rwyText = Trim(rwyText)
             If rwyText > "" Then
-                lat1 = Val(rwyText)
+                inputLat = Val(rwyText)
             Else
-                ns1 = 1
+                missing = 1
             End If
             rwyText = txtInputLongitude.Text
             rwyText = Trim(rwyText)
             If rwyText > "" Then
-                lon1 = Val(rwyText)
+                inputLon = Val(rwyText)
             Else
-                ns1 = 1
+                missing = 1
             End If
 
-            ' ns1 is set by any missing coordinate, and the distance is computed only when all
-            ' four values were found.
-            If ns1 = 0 Then
-                distinM = distance(val1, val2, lat1, lon1, "N")
-                txtInputDistance.Text = distinM.ToString
+            ' Any missing coordinate sets missing, and the distance is computed only when all four
+            ' values were found.
+            If missing = 0 Then
+                distinNm = distance(aptLat, aptLon, inputLat, inputLon, "N")
+                txtInputDistance.Text = distinNm.ToString
                 ' result in km
-                distinKM = distance(val1, val2, lat1, lon1, "K")
+                distinKM = distance(aptLat, aptLon, inputLat, inputLon, "K")
                 txtInputDistanceKm.Text = distinKM.ToString
 
             Else

@@ -6,36 +6,36 @@ Partial Public Class Form1
         Dim DepStr As String = ""
         Dim ArrStr As String = ""
         Dim icaoStr As String = ""
-        Dim icoadata As String = ""
+        Dim depIcao As String = ""
         Dim tData As String = ""
-        Dim LonDep As Object
         Dim LatDep As Object
-        Dim LonArr As Object
+        Dim LonDep As Object
         Dim LatArr As Object
-        Dim DistDeg As Integer
+        Dim LonArr As Object
+        Dim DistNm As Integer
         Dim DistKm As Integer
         Dim ErrSw As Integer = 0
-        DistDeg = 0
+        DistNm = 0
         DistKm = 0
         My.Computer.Audio.Play("switch_small.wav", AudioPlayMode.Background)
 
-        LonDep = 0
-        LonArr = 0
         LatDep = 0
         LatArr = 0
+        LonDep = 0
+        LonArr = 0
 
-        icoadata = txtDepIcao.Text
-        icoadata = Trim(icoadata)
+        depIcao = txtDepIcao.Text
+        depIcao = Trim(depIcao)
         tData = txtArrIcao.Text
         tData = Trim(tData)
-        icaoStr = icoadata + "_" + tData
+        icaoStr = depIcao + "_" + tData
 
         If icaoStr > "" Then
             DepStr = getAirportStr(icaoStr, "D")
             ' A missing airport comes back as the string "error", which is checked after each
             ' lookup.
             If DepStr = "error" Then
-                MsgBox("Icao: " & icoadata & " not Found, could be removed.")
+                MsgBox("Icao: " & depIcao & " not Found, could be removed.")
                 Exit Sub
             End If
             ArrStr = getAirportStr(icaoStr, "A")
@@ -51,14 +51,14 @@ Partial Public Class Form1
                 tData = Trim(tData)
                 ' Val reads the leading number and gives 0 when there is none, so unreadable text
                 ' yields 0 degrees rather than an error. Only a short row sets ErrSw.
-                LonDep = Val(tData)
+                LatDep = Val(tData)
             Else
                 ErrSw = 1
             End If
             If Len(DepStr) > 82 Then
                 tData = DepStr.Substring(82, Len(DepStr) - 82)
                 tData = Trim(tData)
-                LatDep = Val(tData)
+                LonDep = Val(tData)
             Else
                 ErrSw = 1
             End If
@@ -66,14 +66,14 @@ Partial Public Class Form1
             If Len(ArrStr) > 73 Then
                 tData = ArrStr.Substring(58, 16)
                 tData = Trim(tData)
-                LonArr = Val(tData)
+                LatArr = Val(tData)
             Else
                 ErrSw = 1
             End If
             If Len(ArrStr) > 82 Then
                 tData = ArrStr.Substring(82, Len(ArrStr) - 82)
                 tData = Trim(tData)
-                LatArr = Val(tData)
+                LonArr = Val(tData)
             Else
                 ErrSw = 1
             End If
@@ -82,11 +82,11 @@ Partial Public Class Form1
             ' rounded away before display.
             If ErrSw = 0 Then
                 ' -- Nautical Miles
-                DistDeg = distance(LonDep, LatDep, LonArr, LatArr, "N")
-                txtDistance.Text = DistDeg.ToString
+                DistNm = distance(LatDep, LonDep, LatArr, LonArr, "N")
+                txtDistance.Text = DistNm.ToString
 
                 ' -- Kilometers --
-                DistKm = distance(LonDep, LatDep, LonArr, LatArr, "K")
+                DistKm = distance(LatDep, LonDep, LatArr, LonArr, "K")
                 txtDistanceKm.Text = DistKm.ToString
             Else
                 txtDistance.Text = "?"
