@@ -112,7 +112,6 @@ Partial Public Class Form1
         Dim CurIcaoListcount As Integer
         Dim icaoField As String
         Dim tmpIcao As String
-        Dim icaoStr As String = ""
         Dim tmpListStr As String = ""
 
         tmpIcao = ""
@@ -307,8 +306,8 @@ Partial Public Class Form1
                     ProgressBar7.Visible = False
 
                     ' CInt throws if either box holds text that is not a number.
-                    curListBoxIcaocount = CInt(txtList1Count.Text.ToString)
-                    curListBoxcount = CInt(TextBox1.Text.ToString)
+                    curListBoxIcaocount = CInt(txtList1Count.Text)
+                    curListBoxcount = CInt(TextBox1.Text)
                     If curListBoxcount > curListBoxIcaocount Then
                         MsgBox("There are more Icao Rec than Loaded airports !?")
                         MsgBox("You removed Aiport Records without replacing them ?")
@@ -344,38 +343,33 @@ Partial Public Class Form1
         Dim curListBoxcount As Integer = ListBox1.Items.Count
         Dim curListBoxIcaocount As Integer = IcaoListBox.Items.Count
         Dim listString As String = ""
-        Dim i As Integer = 0
         Dim j As Integer = 0
         Dim Mess As String
         Dim Title As String
         Dim Style As Integer
         Dim Response As MsgBoxResult
-        Dim tmpIcao As String = ""
         Dim tmpString As String = ""
         Dim searchString As String = ""
         Dim laststring As String = ""
-        Dim tmpIcao2 As String = ""
-        Dim Found As Boolean = False
-        Dim x As Integer = 0
+        Dim tmpIcao As String = ""
 
         Mess = "Delete List Item selected ?"
         Style = vbYesNo + vbQuestion + vbDefaultButton2
         Title = ""
         listString = ListBox1.SelectedItem
-        tmpIcao2 = Mid(listString, 1, 4)
-        tmpIcao2 = Trim(tmpIcao2)
+        tmpIcao = Mid(listString, 1, 4)
+        tmpIcao = Trim(tmpIcao)
         laststring = Mid(listString, 7, 4)
         laststring = Trim(laststring)
         Title = listString
-        x = ListBox1.SelectedIndex
 
         ' Only live header rows can be deleted: the ICAO field needs more than two characters and
         ' no "????" marker.
-        If Len(tmpIcao2) > 2 And laststring <> "????" And curListBoxIcaocount > 0 Then
+        If Len(tmpIcao) > 2 And laststring <> "????" And curListBoxIcaocount > 0 Then
             If curListBoxcount > 0 Then
                 Response = MsgBox(Mess, Style, Title)
                 If Response = vbYes AndAlso curListBoxcount > 0 Then
-                    If Len(tmpIcao2) > 2 And laststring <> "????" Then
+                    If Len(tmpIcao) > 2 And laststring <> "????" Then
                         ' The full original row is kept in ListBox2 so ListBox2_Click can write it
                         ' back over the placeholder.
                         ListBox2.Items.Add(listString)
@@ -399,7 +393,7 @@ Partial Public Class Form1
                             tmpString = IcaoListBox.Items(j)
                             tmpString = Mid(tmpString, 1, 4)
                             tmpString = Trim(tmpString)
-                            If tmpString = tmpIcao2 Then
+                            If tmpString = tmpIcao Then
                                 IcaoListBox.Items.RemoveAt(j)
                                 Exit Do
                             End If
@@ -499,7 +493,7 @@ Partial Public Class Form1
                 MsgBox("Airport " & tmpIcao & " Re-Inserted")
                 TextBox1.Text = IcaoListBox.Items.Count.ToString
 
-                curListBox1Count = Val(txtList1Count.Text.ToString)
+                curListBox1Count = Val(txtList1Count.Text)
                 curListBox1Count = curListBox1Count + 1
                 txtList1Count.Text = curListBox1Count.ToString
             End If
@@ -524,14 +518,12 @@ Partial Public Class Form1
         Dim Style As Integer = 0
         Dim Response As MsgBoxResult
         Dim tmpIcao As String = ""
-        Dim lastString As String = ""
         Dim newString As String = ""
         Dim searchString As String = ""
         Dim searchIcao As String = ""
         Dim Found As Boolean = False
 
         tmpIcao = ""
-        lastString = ""
 
         listString = ListBox1.SelectedItem
         tmpIcao = Mid(listString, 1, 4)
@@ -635,7 +627,6 @@ Partial Public Class Form1
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim curListBoxcount As Integer
-        Dim curIcaolistcount As Integer = 0
 
         curListBoxcount = ListBox1.Items.Count
         My.Computer.Audio.Play("switch_small.wav", AudioPlayMode.Background)

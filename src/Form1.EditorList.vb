@@ -9,9 +9,7 @@ Partial Public Class Form1
         Dim k As Integer
         Dim s0 As String = ""
         Dim b As Boolean
-        Dim er0 As String
         Dim t0 As String = ""
-        Dim sc As MsgBoxStyle
         Dim s As Integer = 0
         b = False
         If i > 0 Then
@@ -30,9 +28,6 @@ Partial Public Class Form1
             If e.Button = MouseButtons.Right Then
 
             Else
-                er0 = "Delete Item / Modify Item (data saved)"
-                sc = MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2
-                Dim s1 As String = s0
                 ' Row 0 is the airport record and every later row is a runway record. The two are
                 ' parsed with different column positions.
                 If j = 0 Then
@@ -135,7 +130,6 @@ Partial Public Class Form1
         Dim vsearch As String
         Dim s As String
         Dim s1 As String
-        Dim d1 As MsgBoxResult
         Dim w As Boolean
         Dim er0 As String
         Dim t0 As String = ""
@@ -174,13 +168,13 @@ Partial Public Class Form1
                 er0 = "Load Airports - click on [Load Apt's]"
                 sc = MsgBoxStyle.Question + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2
                 s1 = "[Load Apt's]"
-                d1 = MsgBox(er0, sc, s1)
+                MsgBox(er0, sc, s1)
             ElseIf Len(t0) < 3 Then
                 w = True
                 er0 = "Icao code must have a minimum of 3 digit's" + vbCrLf + vbCrLf + " and maximum 4 digit's!"
                 sc = MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2
                 s1 = "Wrong Icao code: " + t0
-                d1 = MsgBox(er0, sc, s1)
+                MsgBox(er0, sc, s1)
             End If
         End If
         If Not w Then
