@@ -98,13 +98,11 @@ Partial Public Class Form1
 
         Dim aptLine As String = ""
         Dim rwyText As String = ""
-        Dim rwyTextFin As String = ""
-        Dim zeilenCount As String
         Dim err As Integer = 0
         Dim apt As String = ""
 
         Dim s1 As String
-        Dim longit As String
+        Dim decimals As String
         Dim p As Integer
 
         My.Computer.Audio.Play("switch_small.wav", AudioPlayMode.Background)
@@ -186,9 +184,9 @@ Partial Public Class Form1
         ' p is the 1-based position of the first dot, and the text after it must be exactly six
         ' characters. "46.993200" gives p = 3 and "993200" passes, while "46.9932" fails. With no
         ' dot, p is 0, the whole text is measured, and a second message can follow the first.
-        longit = Trim(Mid(s1, p + 1, Len(s1)))
+        decimals = Trim(Mid(s1, p + 1, Len(s1)))
 
-        If Len(longit) < 6 Or Len(longit) > 6 Then
+        If Len(decimals) < 6 Or Len(decimals) > 6 Then
             err = 1
             MsgBox("Latitude " & s1 & "  wrong (requested 6 decimals)" & vbCrLf & vbCrLf & "(example: 46.993200 or -110.234000)")
         End If
@@ -201,9 +199,9 @@ Partial Public Class Form1
             err = 1
             MsgBox("Longitude " & s1 & "  wrong (example: 46.993200 or -110.234000)")
         End If
-        longit = Trim(Mid(s1, p + 1, Len(s1)))
+        decimals = Trim(Mid(s1, p + 1, Len(s1)))
 
-        If Len(longit) < 6 Or Len(longit) > 6 Then
+        If Len(decimals) < 6 Or Len(decimals) > 6 Then
             err = 1
             MsgBox("Longitude " & s1 & "  wrong (requested 6 decimals)" & vbCrLf & vbCrLf & "(example: 46.993200 or -110.234000)")
         End If
@@ -245,8 +243,8 @@ Partial Public Class Form1
             MsgBox("Rwy-Latitude " & s1 & "  wrong (example: 46.993200 or -110.234000)")
         End If
         If s1 > "" Then
-            longit = Trim(Mid(s1, p + 1, Len(s1)))
-            If Len(longit) < 6 Or Len(longit) > 6 Then
+            decimals = Trim(Mid(s1, p + 1, Len(s1)))
+            If Len(decimals) < 6 Or Len(decimals) > 6 Then
                 err = 1
                 MsgBox("Rwy-Latitude " & s1 & "  wrong (requested 6 decimals)" & vbCrLf & vbCrLf & "(example: 46.993200 or -110.234000)")
             End If
@@ -260,8 +258,8 @@ Partial Public Class Form1
             MsgBox("Rwy-Longitude " & s1 & "  wrong (example: 46.993200 or -110.234000)")
         End If
         If s1 > "" Then
-            longit = Trim(Mid(s1, p + 1, Len(s1)))
-            If Len(longit) < 6 Or Len(longit) > 6 Then
+            decimals = Trim(Mid(s1, p + 1, Len(s1)))
+            If Len(decimals) < 6 Or Len(decimals) > 6 Then
                 err = 1
                 MsgBox("Rwy-Longitude " & s1 & "  wrong (requested 6 decimals)" & vbCrLf & vbCrLf & "(example: 46.993200 or -110.234000)")
             End If
@@ -361,21 +359,19 @@ Partial Public Class Form1
 
     Private Sub btnAddInputToAirportFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddInputToAirportFile.Click
 
-        Dim z, zNow, zNowI As Integer
-        Dim zNowL1 As Integer = ListBox3.Items.Count
-        Dim zNowL2 As Integer = IcaoListBox.Items.Count
+        Dim zNowI As Integer
+        Dim editorCount As Integer = ListBox3.Items.Count
+        Dim icaoCount As Integer = IcaoListBox.Items.Count
 
         Dim aptLine As String = ""
-        Dim err As Integer = 0
         Dim Count As Integer
         Dim countI As Integer = 0
         Dim z1 As Integer = 0
         Dim s1 As String = ""
         Dim airportExist As Boolean = False
         Dim Msg As String
-        Dim AddOK As Boolean
         Dim Result As MsgBoxResult
-        Dim AddAirportError As Boolean = True
+        Dim AddAllowed As Boolean = True
         Dim apt As String
 
         My.Computer.Audio.Play("switch_small.wav", AudioPlayMode.Background)
@@ -383,16 +379,14 @@ Partial Public Class Form1
 
         Msg = "Confirm add/save this Airport ?"
 
-        AddOK = False
         ' A runway typed in but not yet copied would be lost when the fields are cleared after a
         ' save. The add therefore stops until those fields are copied or emptied.
         If Trim(txtInputRwyId.Text) > "" Or Trim(txtInputCourse.Text) > "" Or Trim(txtInputFrequency.Text) > "" Or Trim(txtrwylat.Text) > "" Or Trim(txtrwylon.Text) > "" Then
-            AddOK = True
             MsgBox("Runway Data Fields not cleared!" & vbCrLf & vbCrLf & "Use [C] copy or [Copy to Editor] into Airport Editor-List." & vbCrLf & vbCrLf & " OR " & vbCrLf & vbCrLf & "Clear/Delete Fields")
             Exit Sub
         End If
 
-        If zNowL1 > 0 Then
+        If editorCount > 0 Then
 
             Result = MsgBox(Msg, MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, "Add this Airport to your Airport List.")
 
@@ -409,24 +403,23 @@ Partial Public Class Form1
                     MsgBox("Can't read Icao Name")
                 End If
                 ' Every loaded line is scanned with no early exit, so the last match visited
-                ' decides the result; that is the lowest-indexed match. AddAirportError starts
-                ' True, and here True means the add goes ahead. A match sets it False, unless that
-                ' line's characters 7–10 read "????".
+                ' decides the result; that is the lowest-indexed match. AddAllowed starts
+                ' True. A match sets it False, unless that line's characters 7–10 read "????".
                 For zNowI = ListBox1.Items.Count - 1 To 0 Step -1
                     s1 = ListBox1.Items.Item(zNowI)
                     s1 = Trim(Mid(s1, 1, 4))
                     If s1 = apt Then
-                        AddAirportError = False
+                        AddAllowed = False
                         s1 = ListBox1.Items.Item(zNowI)
                         s1 = Trim(Mid(s1, 7, 4))
-                        If s1 = "????" Then AddAirportError = True
+                        If s1 = "????" Then AddAllowed = True
                     End If
                 Next
 
-                If AddAirportError = True Then
+                If AddAllowed = True Then
                     ' Editor lines are appended to the loaded list in their order, and the editor
                     ' list is then emptied.
-                    For Count = 0 To zNowL1 - 1 Step 1
+                    For Count = 0 To editorCount - 1 Step 1
                         aptLine = ListBox3.Items.Item(Count)
                         ListBox1.Items.Add(aptLine)
                     Next Count
@@ -439,7 +432,7 @@ Partial Public Class Form1
                     airportExist = False
                     ' Each ICAO is added to the ICAO list only once, and TextBox1 then shows the
                     ' list's size.
-                    For Count = 0 To zNowL2 - 1 Step 1
+                    For Count = 0 To icaoCount - 1 Step 1
                         aptLine = IcaoListBox.Items.Item(Count)
                         aptLine = Trim(aptLine)
                         If aptLine = apt Then airportExist = True
@@ -461,8 +454,7 @@ Partial Public Class Form1
                         If s1 = apt Then ListBox2.Items.RemoveAt(z1)
                         z1 = z1 - 1
                     End While
-                    zNowL1 = ListBox2.Items.Count
-                    If zNowL1 <= 0 Then
+                    If ListBox2.Items.Count <= 0 Then
                         ListBox2.Visible = False
                     End If
 
