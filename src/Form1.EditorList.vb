@@ -139,8 +139,8 @@ Partial Public Class Form1
         irwy = ListBox3.Items.Count
         w = False
         Dim sc As MsgBoxStyle
-        Dim s9 As Integer = 0
-        Dim v9 As String = ""
+        Dim p As Integer = 0
+        Dim decimals As String = ""
         Button9.Visible = False
         t0 = Trim(txtInputIcao.Text)
         ' Airport records can only be checked for duplicates after the airport file is loaded, and
@@ -205,29 +205,29 @@ Partial Public Class Form1
             txtInputLatitude.Text = Replace(txtInputLatitude.Text, ",", ".")
             t0 = txtInputLatitude.Text ' 46.99320 / -110.23400
             t0 = Trim(t0)
-            s9 = InStr(1, t0, ".", CompareMethod.Text)
-            If s9 = 0 Then
+            p = InStr(1, t0, ".", CompareMethod.Text)
+            If p = 0 Then
                 w = True
                 MsgBox("Latitude " + t0 + "  wrong (example: 46.993200 or -110.234000)")
             End If
             ' The text after the first dot must have exactly 6 digits. For example, "46.993200"
             ' gives "993200" and passes, while "46.9932" fails. With no dot, the whole string is
             ' tested, so both messages can appear.
-            v9 = Trim(Mid(t0, s9 + 1, Len(t0)))
-            If Len(v9) < 6 Or Len(v9) > 6 Then
+            decimals = Trim(Mid(t0, p + 1, Len(t0)))
+            If Len(decimals) < 6 Or Len(decimals) > 6 Then
                 w = True
                 MsgBox("Latitude " + t0 + "  wrong (requested 6 decimals)" + vbCrLf + vbCrLf + "(example: 46.993200 or -110.234000)")
             End If
             txtInputLongitude.Text = Replace(txtInputLongitude.Text, ",", ".")
             t0 = txtInputLongitude.Text ' 46.99320 / -110.23400
             t0 = Trim(t0)
-            s9 = InStr(1, t0, ".", CompareMethod.Text)
-            If s9 = 0 Then
+            p = InStr(1, t0, ".", CompareMethod.Text)
+            If p = 0 Then
                 w = True
                 MsgBox("Longitude " + t0 + "  wrong (example: 46.993200 or -110.234000)")
             End If
-            v9 = Trim(Mid(t0, s9 + 1, Len(t0)))
-            If Len(v9) < 6 Or Len(v9) > 6 Then
+            decimals = Trim(Mid(t0, p + 1, Len(t0)))
+            If Len(decimals) < 6 Or Len(decimals) > 6 Then
                 w = True
                 MsgBox("Longitude " + t0 + "  wrong (requested 6 decimals)" + vbCrLf + vbCrLf + "(example: 46.993200 or -110.234000)")
             End If
@@ -269,9 +269,9 @@ Partial Public Class Form1
         Dim s0 As String
         Dim s1 As String
         Dim er0 As Integer
-        Dim s2 As String = ""
+        Dim decimals As String = ""
         er0 = 0
-        Dim pp As Integer = 0
+        Dim p As Integer = 0
         s1 = ""
         irwy = ListBox3.Items.Count
         Button9.Visible = False
@@ -300,38 +300,38 @@ Partial Public Class Form1
         txtInputFrequency.Text = Replace(txtInputFrequency.Text, ",", ".")
         s1 = Trim(txtInputFrequency.Text)
         If s1 <> "---" Then
-            pp = InStr(1, s1, ".", CompareMethod.Text)
-            If pp = 0 Or Len(s1) < 6 Then
+            p = InStr(1, s1, ".", CompareMethod.Text)
+            If p = 0 Or Len(s1) < 6 Then
                 er0 = 1
                 MsgBox("Ils Frequency: " + s1 + "  wrong (example: 110.90 or 108.85 or [left empty])")
             End If
         End If
         txtrwylat.Text = Replace(txtrwylat.Text, ",", ".")
         s1 = Trim(txtrwylat.Text)
-        pp = InStr(1, s1, ".", CompareMethod.Text)
+        p = InStr(1, s1, ".", CompareMethod.Text)
         ' Runway coordinates are optional. If given, they need a dot and exactly 6 decimals, like
         ' the airport coordinates.
-        If pp = 0 And s1 > "" Then
+        If p = 0 And s1 > "" Then
             er0 = 1
             MsgBox("Rwy-Latitude " + s1 + "  wrong (example: 46.993200 or -110.234000)")
         End If
         If s1 > "" Then
-            s2 = Trim(Mid(s1, pp + 1, Len(s1)))
-            If Len(s2) < 6 Or Len(s2) > 6 Then
+            decimals = Trim(Mid(s1, p + 1, Len(s1)))
+            If Len(decimals) < 6 Or Len(decimals) > 6 Then
                 er0 = 1
                 MsgBox("Rwy-Latitude " + s1 + "  wrong (requested 6 decimals)" + vbCrLf + vbCrLf + "(example: 46.993200 or -110.234000)")
             End If
         End If
         txtrwylon.Text = Replace(txtrwylon.Text, ",", ".")
         s1 = Trim(txtrwylon.Text)
-        pp = InStr(1, s1, ".", CompareMethod.Text)
-        If pp = 0 And s1 > "" Then
+        p = InStr(1, s1, ".", CompareMethod.Text)
+        If p = 0 And s1 > "" Then
             er0 = 1
             MsgBox("Rwy-Longitude " + s1 + "  wrong (example: 46.993200 or -110.234000)")
         End If
         If s1 > "" Then
-            s2 = Trim(Mid(s1, pp + 1, Len(s1)))
-            If Len(s2) < 6 Or Len(s2) > 6 Then
+            decimals = Trim(Mid(s1, p + 1, Len(s1)))
+            If Len(decimals) < 6 Or Len(decimals) > 6 Then
                 er0 = 1
                 MsgBox("Rwy-Longitude " + s1 + "  wrong (requested 6 decimals)" + vbCrLf + vbCrLf + "(example: 46.993200 or -110.234000)")
             End If
