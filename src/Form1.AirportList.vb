@@ -306,9 +306,7 @@ Partial Public Class Form1
                     ProgressBar7.Visible = False
 
                     ' CInt throws if either box holds text that is not a number.
-                    curListBoxIcaocount = CInt(txtList1Count.Text)
-                    curListBoxcount = CInt(TextBox1.Text)
-                    If curListBoxcount > curListBoxIcaocount Then
+                    If CInt(txtList1Count.Text) < CInt(TextBox1.Text) Then
                         MsgBox("There are more Icao Rec than Loaded airports !?")
                         MsgBox("You removed Aiport Records without replacing them ?")
                         MsgBox("1) Pls.check    2) Create a New_apts.txt File.")
